@@ -36,4 +36,10 @@ Module Module1
 
     Public Diretorio As String = My.Application.Info.DirectoryPath
 
+    Sub Main()
+        Dim f As New FrmTex
+        f.ShowDialog()
+        If f.dr = 1 Then Console.WriteLine(f.dirtx)
+    End Sub
+
 End Module
