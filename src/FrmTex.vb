@@ -7,13 +7,13 @@ Public Class FrmTex
     ''' <summary>
     ''' Directorio is the local root. Back on the local tab stops when Label1 equals it.
     ''' </summary>
-    Public Directorio As String = Disco
+    Public Directorio As String = IO.Path.GetFullPath(Disco)
     Public Imgs As String = DirTex
     ''' <summary>
-    ''' DirectorioWeb and ImgsWeb both start as Nuvem. Back on the cloud tab stops when Label3
-    ''' equals DirectorioWeb.
+    ''' DirectorioWeb is Nuvem as a full path, and ImgsWeb is Nuvem. Back on the cloud tab stops
+    ''' when Label3 equals DirectorioWeb.
     ''' </summary>
-    Public DirectorioWeb As String = Nuvem
+    Public DirectorioWeb As String = IO.Path.GetFullPath(Nuvem)
     Public ImgsWeb As String = Nuvem
 
     'vars para carregar img no datagridview
@@ -559,7 +559,7 @@ Public Class FrmTex
 
             ' Drops the last path segment and the last breadcrumb step: "C:\Tex\Madeira\Pinho"
             ' becomes "C:\Tex\Madeira" and "... >> Madeira >> Pinho" becomes "... >> Madeira".
-            caminho = caminho.Substring(0, caminho.LastIndexOf("\")) 'Remove o último diretório
+            caminho = caminho.Substring(0, caminho.LastIndexOf(IO.Path.DirectorySeparatorChar)) 'Remove o último diretório
             texto2 = texto2.Substring(0, texto2.LastIndexOf(seta)) 'Remove o último categoria
             Dim caminhoabs As String = caminho
             Label3.Text = caminhoabs
@@ -661,7 +661,7 @@ Public Class FrmTex
 
             Pic2.Visible = True '**Habilita animação carregando
 
-            caminho = caminho.Substring(0, caminho.LastIndexOf("\")) 'Remove o último diretório
+            caminho = caminho.Substring(0, caminho.LastIndexOf(IO.Path.DirectorySeparatorChar)) 'Remove o último diretório
             texto2 = texto2.Substring(0, texto2.LastIndexOf(seta)) 'Remove o último categoria
             Dim caminhoabs As String = caminho
             Label1.Text = caminhoabs
