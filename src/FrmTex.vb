@@ -341,7 +341,7 @@ Public Class FrmTex
     '****
     'Duplo Click nos datagridviews
     '****
-    Private Sub DataGridView2_CellDoubleClick() Handles DataGridView2.CellContentDoubleClick
+    Private Sub DataGridView2_CellDoubleClick() Handles DataGridView2.CellDoubleClick
 
         ' False then True leaves _Click2 True. What matters is _Click going False, which stops a
         ' back listing paused in DoEvents.
@@ -442,7 +442,7 @@ Public Class FrmTex
 
     End Sub
 
-    Private Sub DataGridView1_CellDoubleClick() Handles DataGridView1.CellContentDoubleClick
+    Private Sub DataGridView1_CellDoubleClick() Handles DataGridView1.CellDoubleClick
 
         _Click2 = False
         _Click2 = True
@@ -1082,16 +1082,14 @@ Public Class FrmTex
             End If
 
             If IO.Directory.Exists(NuvemB & "photos") Then
-                ' Directory.Delete without the recursive flag removes only an empty folder and
-                ' throws otherwise. Nothing here catches it, so the exception leaves through Load.
-                IO.Directory.Delete(NuvemB & "photos")
+                IO.Directory.Delete(NuvemB & "photos", True)
             End If
             If IO.Directory.Exists(NuvemB & "music") Then
-                IO.Directory.Delete(NuvemB & "music")
+                IO.Directory.Delete(NuvemB & "music", True)
             End If
 
             If IO.Directory.Exists(NuvemB & "documents") Then
-                IO.Directory.Delete(NuvemB & "documents")
+                IO.Directory.Delete(NuvemB & "documents", True)
             End If
 
             If IO.File.Exists(NuvemB & "ownCloudUserManual.pdf") Then
@@ -1150,8 +1148,8 @@ Public Class FrmTex
         Dim retorno As Integer
         Dim tabPage As Integer = Me.TabControl1.SelectedIndex
 
-        ' 0 doubles as "no match".
-        retorno = 0
+        ' -1 means "no match".
+        retorno = -1
 
         Try
 
@@ -1435,9 +1433,9 @@ Public Class FrmTex
             Dim controller As Integer = Me.getDataGridViewIndex(e.KeyChar.ToString)
             Dim dt = Me.DataGridView2
 
-            ' Row 0 is never jumped to, because 0 also means no match. Setting CurrentCell raises
-            ' SelectionChanged, which updates the preview.
-            If controller <> 0 Then
+            ' -1 means no match. Setting CurrentCell raises SelectionChanged, which updates the
+            ' preview.
+            If controller <> -1 Then
                 dt.CurrentCell = dt.Rows(controller).Cells(1)
                 dt.FirstDisplayedScrollingRowIndex = controller
             End If
@@ -1456,7 +1454,7 @@ Public Class FrmTex
             Dim controller As Integer = Me.getDataGridViewIndex(e.KeyChar.ToString)
             Dim dt = Me.DataGridView1
 
-            If controller <> 0 Then
+            If controller <> -1 Then
                 ' The cloud grid lands on the image cell and the local grid on the name cell. With
                 ' full-row selection both select the whole row.
                 dt.CurrentCell = dt.Rows(controller).Cells(0)
@@ -1571,9 +1569,8 @@ Public Class FrmTex
                     System.Windows.Forms.Application.DoEvents()
 
                     ' Takes the first tamanho characters, so "pin" matches "Pinho.jpg" as a
-                    ' case-insensitive prefix. A name shorter than the filter throws here. That
-                    ' folder's Catch shows the message and the rest of that folder is skipped.
-                    filtroc = arq.Name.Substring(0, arq.Name.Length - (arq.Name.Length - tamanho))
+                    ' case-insensitive prefix. A name shorter than the filter does not match.
+                    filtroc = Mid(arq.Name, 1, tamanho)
                     If LCase(filtroc) = LCase(filtro) Then
 
                         If LCase(arq.Extension) = ".jpg" _

@@ -25,8 +25,8 @@ Module Module1
     ''' </summary>
     Public Nuvem As String = Environ("HOMEDRIVE") & Environ("HOMEPATH") & "\ownCloud\CyneVexacessorios\Texturas"
     Public Disco As String = Environ("HOMEDRIVE") & "\CyneVextexturas" ' C:\usuarios  caminho
-    Public NuvemB As String = Environ("HOMEDRIVE") & Environ("HOMEPATH") & "\ownCloud"
-    Public IcoNuvem As String = Environ("HOMEDRIVE") & Environ("HOMEPATH") & "\Links"
+    Public NuvemB As String = Environ("HOMEDRIVE") & Environ("HOMEPATH") & "\ownCloud\"
+    Public IcoNuvem As String = Environ("HOMEDRIVE") & Environ("HOMEPATH") & "\Links\"
 
     ''' <summary>
     ''' This nests a folder of the same name, e.g. C:\CyneVextexturas\CyneVextexturas when

@@ -33,6 +33,7 @@ Public Class FrmTexTests
         File.WriteAllBytes(Path.Combine(r, "CyneVextexturas/Madeira/Pinho/medidas.txt"), New Byte(4999) {})
         File.WriteAllText(Path.Combine(r, "CyneVextexturas/notas.txt"), "x")
         Imagem(r, "ownCloud/CyneVexacessorios/Texturas/Marmore.JPG")
+        File.WriteAllText(Path.Combine(r, "ownCloud/CyneVexacessorios/Texturas/x"), "x")
         Imagem(r, "ownCloud/CyneVexacessorios/Texturas/Pedra/granito.png")
         Imagem(r, "ownCloud/CyneVexacessorios/Texturas/Pedra/Escuro/basalto.png")
         Imagem(r, "ownCloud/CyneVexacessorios/Texturas/Pedra/Escuro/Ebano.gif")
@@ -63,6 +64,11 @@ Public Class FrmTexTests
         g.CurrentCell = Linha(g, nome).Cells(1)
     End Sub
 
+    Private Shared Sub DuploClique(g As DataGridView, nome As String)
+        Escolhe(g, nome)
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(g, {New DataGridViewCellEventArgs(1, Linha(g, nome).Index)})
+    End Sub
+
     <Fact>
     Sub Load_ListsLocalFoldersWithSubtreeSizeAndImagesOnly()
         Assert.Equal(RaizLocal, Nomes(f.DataGridView2))
@@ -81,8 +87,7 @@ Public Class FrmTexTests
 
     <Fact>
     Sub DoubleClickOnFolder_ListsItAndExtendsBreadcrumb()
-        Escolhe(f.DataGridView2, "Madeira")
-        Chama("DataGridView2_CellDoubleClick")
+        DuploClique(f.DataGridView2, "Madeira")
         Assert.Equal({"Pinho", "pinho1.png"}, Nomes(f.DataGridView2))
         Assert.Equal("... >> Madeira", f.lbCategoria1.Text)
         Assert.True(f.Button8.Enabled)
@@ -115,8 +120,7 @@ Public Class FrmTexTests
     <Fact>
     Sub CloudBack_GoesUpOneFolderAtATime_ThenRelistsRootAndDisablesItself()
         f.TabControl1.SelectedIndex = 1
-        Escolhe(f.DataGridView1, "Pedra")
-        Chama("DataGridView1_CellDoubleClick")
+        DuploClique(f.DataGridView1, "Pedra")
         Escolhe(f.DataGridView1, "Escuro")
         f.Button6.PerformClick()
         Assert.Equal({"Ebano.gif", "basalto.png"}, Nomes(f.DataGridView1))
@@ -169,16 +173,37 @@ Public Class FrmTexTests
         f.Button8.PerformClick()
         Assert.Equal(RaizLocal, Nomes(f.DataGridView2))
 
-        f.TabControl1.SelectedIndex = 1
-        f.TextBox1.Text = "BA"
-        Chama("TextBox1_KeyUp", f.TextBox1, New KeyEventArgs(Keys.Enter))
+        ' The cloud root holds the file "x", a name shorter than the text. A message box shown
+        ' instead is counted and closed, so the test fails rather than hangs.
+        Dim mensagens As Integer = 0
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each m In Application.OpenForms.Cast(Of Form).Where(Function(x) x IsNot f).ToList()
+                                   mensagens += 1
+                                   m.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            f.TabControl1.SelectedIndex = 1
+            f.TextBox1.Text = "BA"
+            Chama("TextBox1_KeyUp", f.TextBox1, New KeyEventArgs(Keys.Enter))
+        Finally
+            t.Dispose()
+        End Try
         Assert.Equal({"basalto.png"}, Nomes(f.DataGridView1))
+        Assert.Equal(0, mensagens)
     End Sub
 
     <Fact>
     Sub TypedLetter_JumpsToFirstMatchingRow_AndTabGoesToAbrir()
         Chama("DataGridView2_KeyPress", f.DataGridView2, New KeyPressEventArgs("c"c))
         Assert.Equal("Carvalho.jpg", f.DataGridView2.CurrentRow.Cells(1).Value)
+        Chama("DataGridView2_KeyPress", f.DataGridView2, New KeyPressEventArgs("z"c))
+        Assert.Equal("Carvalho.jpg", f.DataGridView2.CurrentRow.Cells(1).Value)
+        Chama("DataGridView2_KeyPress", f.DataGridView2, New KeyPressEventArgs("m"c))
+        Assert.Equal(0, f.DataGridView2.CurrentRow.Index)
+        Assert.Equal("Madeira", f.DataGridView2.CurrentRow.Cells(1).Value)
         Chama("DataGridView2_KeyDown", f.DataGridView2, New KeyEventArgs(Keys.Tab))
         Assert.Same(f.Button6, f.ActiveControl)
     End Sub
@@ -193,6 +218,29 @@ Public Class FrmTexTests
         Assert.True(f.lbCategoria1.Visible)
         Assert.False(f.lbCategoria2.Visible)
         Assert.True(f.btnImport.Visible)
+    End Sub
+
+    <Fact>
+    Sub Load_RemovesOwnCloudSampleItems()
+        Dim nuvem As String = Path.Combine(Raiz, "ownCloud")
+        Imagem(nuvem, "photos/foto.png")
+        Directory.CreateDirectory(Path.Combine(nuvem, "music"))
+        Directory.CreateDirectory(Path.Combine(nuvem, "documents"))
+        File.WriteAllText(Path.Combine(nuvem, "documents/leia.txt"), "x")
+        File.WriteAllText(Path.Combine(nuvem, "ownCloudUserManual.pdf"), "x")
+        Directory.CreateDirectory(Path.Combine(Raiz, "Links"))
+        File.WriteAllText(Path.Combine(Raiz, "Links/ownCloud.lnk"), "x")
+
+        Using g As New FrmTex
+            g.Show()
+            Application.DoEvents()
+            Assert.False(Directory.Exists(Path.Combine(nuvem, "photos")))
+            Assert.False(Directory.Exists(Path.Combine(nuvem, "music")))
+            Assert.False(Directory.Exists(Path.Combine(nuvem, "documents")))
+            Assert.False(File.Exists(Path.Combine(nuvem, "ownCloudUserManual.pdf")))
+            Assert.False(File.Exists(Path.Combine(Raiz, "Links/ownCloud.lnk")))
+            Assert.Equal(RaizLocal, Nomes(g.DataGridView2))
+        End Using
     End Sub
 
     <Fact>
