@@ -90,11 +90,11 @@ Public Class FrmTex
         ' folder now shown on the local and cloud tab, which back, search and import read.
         Label1.Text = Directorio
         Label2.Text = Imgs
-        Button1.Enabled = False
+        Button8.Enabled = False
 
         If IO.Directory.Exists(Directorio) Then
 
-            DataGridView2.Rows.Clear()
+            LimpaGrid(DataGridView2)
 
             Try
 
@@ -141,7 +141,8 @@ Public Class FrmTex
                     Or LCase(subArq.Extension) = ".bmp" _
                     Or LCase(subArq.Extension) = ".gif" Then
 
-                        ' Bitmap.FromFile keeps the file open for as long as the bitmap lives. A
+                        ' Bitmap.FromFile keeps the file open for as long as the bitmap lives, and
+                        ' LimpaGrid disposes it when the grid is next cleared. A
                         ' file with an image extension that GDI+ cannot decode throws, and the
                         ' Catch ends the listing there.
                         Dim bmp As Bitmap = Bitmap.FromFile(subArq.FullName)
@@ -179,7 +180,7 @@ Public Class FrmTex
 
         If IO.Directory.Exists(DirectorioWeb) Then
 
-            DataGridView1.Rows.Clear()
+            LimpaGrid(DataGridView1)
 
             Try
 
@@ -299,6 +300,24 @@ Public Class FrmTex
 
     End Function
 
+    '****
+    'Limpa o grid e libera as imagens das linhas
+    '****
+    Private Sub LimpaGrid(ByVal grid As DataGridView)
+
+        Dim imagens As New List(Of Object)
+        For Each row As DataGridViewRow In grid.Rows
+            imagens.Add(row.Cells(0).Value)
+        Next
+
+        grid.Rows.Clear()
+
+        For Each img In imagens.OfType(Of Image)
+            img.Dispose()
+        Next
+
+    End Sub
+
 
     '****
     'Segura posição do último objeto clicado
@@ -306,35 +325,41 @@ Public Class FrmTex
     Private Sub DataGridView2_SelectionChanged() Handles DataGridView2.SelectionChanged
 
         ' Preview: a file path loads the image, and a folder path shows the folder picture. Any
-        ' other value leaves the previous preview in place. Each file preview opens the file again
-        ' and holds it while the image lives.
+        ' other value, or no current row, leaves the previous preview in place. Each file preview
+        ' opens the file again and holds it until the next preview replaces and disposes it.
+        If Me.DataGridView2.CurrentRow Is Nothing Then Exit Sub
         Dim i As Integer
         i = Me.DataGridView2.CurrentRow.Index '**Pega posição da linha
         Dim texto As String = Me.DataGridView2.Rows.Item(i).Cells(3).Value '**Pega caminho da linha (referência)
 
         Dim cr As Bitmap = My.Resources.Pastadearquivos
+        Dim anterior As Image = PictureBox1.Image
 
         If File.Exists(texto) Then
             PictureBox1.Image = System.Drawing.Bitmap.FromFile(texto)
         ElseIf IO.Directory.Exists(texto) Then
             PictureBox1.Image = cr
         End If
+        If anterior IsNot Nothing AndAlso anterior IsNot PictureBox1.Image Then anterior.Dispose()
 
     End Sub
 
     Private Sub DataGridView1_SelectionChanged() Handles DataGridView1.SelectionChanged
 
+        If Me.DataGridView1.CurrentRow Is Nothing Then Exit Sub
         Dim i As Integer
         i = Me.DataGridView1.CurrentRow.Index
         Dim texto As String = Me.DataGridView1.Rows.Item(i).Cells(3).Value
 
         Dim cr As Bitmap = My.Resources.Pastadearquivos
+        Dim anterior As Image = PictureBox1.Image
 
         If File.Exists(texto) Then
             PictureBox1.Image = System.Drawing.Bitmap.FromFile(texto)
         ElseIf IO.Directory.Exists(texto) Then
             PictureBox1.Image = cr
         End If
+        If anterior IsNot Nothing AndAlso anterior IsNot PictureBox1.Image Then anterior.Dispose()
 
     End Sub
 
@@ -381,7 +406,7 @@ Public Class FrmTex
             Dim numero2 As Integer = 0
 
             dire1 = New DirectoryInfo(Me.Label1.Text)
-            DataGridView2.Rows.Clear()
+            LimpaGrid(DataGridView2)
             Try
                 '****
                 'Add Diretorios na Lista
@@ -427,9 +452,7 @@ Public Class FrmTex
                 Next
 
             Catch ex As Exception
-                If IsNothing(ex) Then
-
-                End If
+                MsgBox(ex.Message)
 
             End Try
         End If
@@ -478,7 +501,7 @@ Public Class FrmTex
 
             dire1 = New DirectoryInfo(Me.Label3.Text)
 
-            DataGridView1.Rows.Clear()
+            LimpaGrid(DataGridView1)
             Try
                 '****
                 'Add Diretorios na Lista
@@ -522,9 +545,7 @@ Public Class FrmTex
                 Next
 
             Catch ex As Exception
-                If IsNothing(ex) Then
-
-                End If
+                MsgBox(ex.Message)
             End Try
         End If
 
@@ -577,7 +598,7 @@ Public Class FrmTex
             Dim folder As Bitmap = My.Resources.folder
             Dim file As Bitmap = My.Resources.file_icon
 
-            DataGridView1.Rows.Clear()
+            LimpaGrid(DataGridView1)
             Try
                 '****
                 'Add Diretorios na Lista
@@ -680,7 +701,7 @@ Public Class FrmTex
             Dim autodwg As Bitmap = My.Resources.icondwg
             Dim f As Bitmap = My.Resources.file_icon
 
-            DataGridView2.Rows.Clear()
+            LimpaGrid(DataGridView2)
             Try
 
                 '****
@@ -807,7 +828,7 @@ Public Class FrmTex
         '**Evita erros decorrente de processos em plano de fundo. (Invoke)**
 
         Dim index As Integer = Me.TabControl1.SelectedIndex
-        If index = 0 Then 'LOCAL
+        If index = 0 AndAlso Me.DataGridView2.CurrentRow IsNot Nothing Then 'LOCAL
 
             Dim i As Integer
             i = Me.DataGridView2.CurrentRow.Index
@@ -846,7 +867,7 @@ Public Class FrmTex
 
                 dire1 = New DirectoryInfo(Me.Label1.Text)
                 '**Começo da recursão até o ultimo objeto**
-                DataGridView2.Rows.Clear()
+                LimpaGrid(DataGridView2)
                 Try
                     '****
                     'Add Diretorios na Lista
@@ -891,9 +912,7 @@ Public Class FrmTex
 
                 Catch ex As Exception
 
-                    If IsNothing(ex) Then
-
-                    End If
+                    MsgBox(ex.Message)
 
                 End Try
 
@@ -913,7 +932,7 @@ Public Class FrmTex
 
             Pic2.Visible = False
 
-        ElseIf index = 1 Then 'REDE
+        ElseIf index = 1 AndAlso Me.DataGridView1.CurrentRow IsNot Nothing Then 'REDE
 
             Dim i As Integer
             i = Me.DataGridView1.CurrentRow.Index
@@ -953,7 +972,7 @@ Public Class FrmTex
                 dire1 = New DirectoryInfo(Me.Label3.Text)
 
                 '**Começo da recursão até o ultimo objeto**
-                DataGridView1.Rows.Clear()
+                LimpaGrid(DataGridView1)
 
                 Try
                     '****
@@ -1000,9 +1019,7 @@ Public Class FrmTex
 
                 Catch ex As Exception
 
-                    If IsNothing(ex) Then
-
-                    End If
+                    MsgBox(ex.Message)
 
                 End Try
             ElseIf File.Exists(texto) Then '**SE UM ARQUIVO FOR SELECIONADO A FORMA RETORNA
@@ -1207,7 +1224,7 @@ Public Class FrmTex
     End Function
 
     Private Sub DataGridView2_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridView2.KeyDown
-        If e.KeyValue = Keys.Enter Then
+        If e.KeyValue = Keys.Enter AndAlso Me.DataGridView2.CurrentRow IsNot Nothing Then
 
             ' Enter does what Abrir does for the current row.
             _Click2 = True
@@ -1241,7 +1258,7 @@ Public Class FrmTex
 
                 Dim trabalhando As FileInfo
                 Dim dt As DirectoryInfo = New DirectoryInfo(Me.Label1.Text)
-                DataGridView2.Rows.Clear()
+                LimpaGrid(DataGridView2)
 
                 Try
                     '****
@@ -1285,9 +1302,7 @@ Public Class FrmTex
 
                 Catch ex As Exception
 
-                    If IsNothing(ex) Then
-
-                    End If
+                    MsgBox(ex.Message)
 
                 End Try
 
@@ -1316,7 +1331,7 @@ Public Class FrmTex
     End Sub
 
     Private Sub DataGridView1_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridView1.KeyDown
-        If e.KeyValue = Keys.Enter Then
+        If e.KeyValue = Keys.Enter AndAlso Me.DataGridView1.CurrentRow IsNot Nothing Then
 
             _Click2 = True
             _Click = False
@@ -1350,7 +1365,7 @@ Public Class FrmTex
                 Dim trabalhando As FileInfo
                 Dim dt As DirectoryInfo = New DirectoryInfo(Label3.Text)
 
-                DataGridView1.Rows.Clear()
+                LimpaGrid(DataGridView1)
 
                 Try
                     '****
@@ -1395,9 +1410,7 @@ Public Class FrmTex
 
                 Catch ex As Exception
 
-                    If IsNothing(ex) Then
-
-                    End If
+                    MsgBox(ex.Message)
 
                 End Try
 
@@ -1619,14 +1632,14 @@ Public Class FrmTex
         If index = 0 Then
 
             ' The search root is the folder now shown, Label1 or Label3.
-            DataGridView2.Rows.Clear()
+            LimpaGrid(DataGridView2)
             Pesquisa(Label1.Text, TextBox1.Text)
 
         Else
 
             If index = 1 Then
 
-                DataGridView1.Rows.Clear()
+                LimpaGrid(DataGridView1)
                 Pesquisa(Label3.Text, TextBox1.Text)
 
             End If
@@ -1643,14 +1656,14 @@ Public Class FrmTex
 
             If index = 0 Then
 
-                DataGridView2.Rows.Clear()
+                LimpaGrid(DataGridView2)
                 Pesquisa(Label1.Text, TextBox1.Text)
 
             Else
 
                 If index = 1 Then
 
-                    DataGridView1.Rows.Clear()
+                    LimpaGrid(DataGridView1)
                     Pesquisa(Label3.Text, TextBox1.Text)
 
                 End If
@@ -1678,7 +1691,7 @@ Public Class FrmTex
     End Sub
 
     ''' <summary>
-    ''' Same listing as AddListaLocal for any folder, except that errors end it without a message.
+    ''' Same listing as AddListaLocal for any folder, except that an error ends it with its own message.
     ''' </summary>
     Sub AddListaEscolhida(ByVal caminho As String)
 
@@ -1686,7 +1699,7 @@ Public Class FrmTex
 
         If IO.Directory.Exists(caminho) Then
 
-            DataGridView2.Rows.Clear()
+            LimpaGrid(DataGridView2)
 
             Try
 
@@ -1744,9 +1757,7 @@ Public Class FrmTex
 
             Catch ex As Exception
 
-                If IsNothing(ex) Then
-
-                End If
+                MsgBox(ex.Message)
 
             End Try
 

@@ -85,12 +85,19 @@ Public Class FrmTexTests
         Assert.Equal("Sem acesso a nuvem!", f.Label5.Text)
     End Sub
 
+    ''' <summary>A disposed image throws on Width.</summary>
+    Private Shared Sub Liberada(img As Image)
+        Assert.Throws(Of ArgumentException)(Function() img.Width)
+    End Sub
+
     <Fact>
-    Sub DoubleClickOnFolder_ListsItAndExtendsBreadcrumb()
+    Sub DoubleClickOnFolder_ListsItAndExtendsBreadcrumb_AndFreesTheOldThumbnails()
+        Dim miniatura As Image = Linha(f.DataGridView2, "Carvalho.jpg").Cells(0).Value
         DuploClique(f.DataGridView2, "Madeira")
         Assert.Equal({"Pinho", "pinho1.png"}, Nomes(f.DataGridView2))
         Assert.Equal("... >> Madeira", f.lbCategoria1.Text)
         Assert.True(f.Button8.Enabled)
+        Liberada(miniatura)
     End Sub
 
     <Fact>
@@ -126,6 +133,12 @@ Public Class FrmTexTests
         Assert.Equal({"Ebano.gif", "basalto.png"}, Nomes(f.DataGridView1))
         Assert.Equal("... >> Pedra >> Escuro", f.lbCategoria2.Text)
 
+        ' Back at the local root relists it, which must leave the cloud back button alone.
+        f.TabControl1.SelectedIndex = 0
+        f.Button8.PerformClick()
+        f.TabControl1.SelectedIndex = 1
+        Assert.True(f.Button1.Enabled)
+
         f.Button1.PerformClick()
         Assert.Equal({"Escuro", "granito.png"}, Nomes(f.DataGridView1))
         Assert.Equal("... >> Pedra", f.lbCategoria2.Text)
@@ -142,15 +155,29 @@ Public Class FrmTexTests
     End Sub
 
     <Fact>
-    Sub SelectingRow_PreviewsTheImageOrTheFolderPicture()
+    Sub SelectingRow_PreviewsTheImageOrTheFolderPicture_AndFreesThePreviousOne()
         Escolhe(f.DataGridView2, "Carvalho.jpg")
-        Assert.Equal(New Size(30, 20), f.PictureBox1.Image.Size)
+        Dim previa As Image = f.PictureBox1.Image
+        Assert.Equal(New Size(30, 20), previa.Size)
         Escolhe(f.DataGridView2, "Madeira")
         Assert.NotEqual(New Size(30, 20), f.PictureBox1.Image.Size)
+        Liberada(previa)
+
+        ' No current row, as while rows are cleared, keeps the preview.
+        previa = f.PictureBox1.Image
+        f.DataGridView2.CurrentCell = Nothing
+        Assert.Same(previa, f.PictureBox1.Image)
     End Sub
 
     <Fact>
-    Sub AbrirOnImage_ClosesWithItsPath_AndSairWithNothing()
+    Sub AbrirOnImage_ClosesWithItsPath_OnNoRowDoesNothing_AndSairWithNothing()
+        f.TextBox1.Text = "nada"
+        f.Button2.PerformClick()
+        f.Button6.PerformClick()
+        Assert.Equal(0, f.dr)
+        Assert.True(f.Visible)
+
+        f.Button8.PerformClick()
         Escolhe(f.DataGridView2, "Carvalho.jpg")
         f.Button6.PerformClick()
         Assert.Equal(1, f.dr)
