@@ -1,6 +1,4 @@
-Imports System.Runtime.CompilerServices
 Imports System.IO
-Imports System.Threading
 
 
 Public Class FrmTex
