@@ -1174,10 +1174,9 @@ Public Class FrmTex
 
                     If Not row.IsNewRow Then
 
-                        ' Keeps only the first character, since Length - (Length - 1) is 1:
-                        ' "Pinho.jpg" gives "P". Matching is by first letter, case-insensitive,
-                        ' and the first such row wins.
-                        Dim current As String = row.Cells(1).Value.ToString.Substring(0, row.Cells(1).Value.ToString.Length - (row.Cells(1).Value.ToString.Length - 1))
+                        ' Keeps only the first character: "Pinho.jpg" gives "P". Matching is by
+                        ' first letter, case-insensitive, and the first such row wins.
+                        Dim current As String = row.Cells(1).Value.ToString.Substring(0, 1)
 
                         If LCase(current) = LCase(id) Then
                             retorno = row.Index
@@ -1196,7 +1195,7 @@ Public Class FrmTex
 
                         If Not row.IsNewRow Then
 
-                            Dim current As String = row.Cells(1).Value.ToString.Substring(0, row.Cells(1).Value.ToString.Length - (row.Cells(1).Value.ToString.Length - 1))
+                            Dim current As String = row.Cells(1).Value.ToString.Substring(0, 1)
 
                             If LCase(current) = LCase(id) Then
                                 retorno = row.Index
