@@ -1129,18 +1129,15 @@ Public Class FrmTex
         ' The only test is whether an ownCloud folder exists under the user's home.
         If Not IO.Directory.Exists(Environ("HOMEDRIVE") & Environ("HOMEPATH") & "\ownCloud") Then
 
-            Dim r As DialogResult
-            r = MsgBox("Para uso das texturas em nuvem é necessário ter o OwnCloud instalado em seu computador. Deseja instalar o OwnCloud agora?", (MsgBoxStyle.YesNo))
-            ' MsgBox returns MsgBoxResult. Its Yes has the same value, 6, as DialogResult.Yes, so
-            ' the comparison holds.
-            If r = DialogResult.Yes Then
+            Dim r As MsgBoxResult
+            r = MsgBox("Para uso das texturas em nuvem é necessário ter o OwnCloud instalado em seu computador. Deseja instalar o OwnCloud agora?", MsgBoxStyle.YesNo)
+            If r = MsgBoxResult.Yes Then
 
                 '**Install OwnCloud
                 Try
                     Me.Focus()
-                    ' The integer 1 goes to the setup program as the argument string "1". If setup
-                    ' fails to start, the error is shown and the form stays open.
-                    Process.Start(My.Application.Info.DirectoryPath & "\ownCloud-1.5.4.2686-setup.exe", 1)
+                    ' If setup fails to start, the error is shown and the form stays open.
+                    Process.Start(My.Application.Info.DirectoryPath & "\ownCloud-1.5.4.2686-setup.exe", "1")
 
                     Me.Close()
 
