@@ -96,11 +96,9 @@ Public Class FrmTex
 
             Try
 
-                Dim n As String = ""
                 Dim numerot As Integer = 0
                 Dim s As String = ""
                 Dim t As String = ""
-                Dim numero As Integer = 0
                 Dim numero2 As Integer = 0
 
                 '****
@@ -109,7 +107,6 @@ Public Class FrmTex
                 Dim dirinfo = New DirectoryInfo(Directorio)
 
                 Dim pastaico = My.Resources.folder
-                Dim fileico = My.Resources.file_icon
 
 
                 For Each di In dirinfo.GetDirectories
@@ -182,11 +179,9 @@ Public Class FrmTex
 
             Try
 
-                Dim n As String = ""
                 Dim numerot As Integer = 0
                 Dim s As String = ""
                 Dim t As String = ""
-                Dim numero As Integer = 0
                 Dim numero2 As Integer = 0
 
                 '****
@@ -195,7 +190,6 @@ Public Class FrmTex
                 Dim dirinfo = New DirectoryInfo(DirectorioWeb)
 
                 Dim pastaico = My.Resources.folder
-                Dim fileico = My.Resources.file_icon
 
 
                 For Each di In dirinfo.GetDirectories
@@ -386,7 +380,6 @@ Public Class FrmTex
         Dim texto As String = Me.DataGridView2.Rows.Item(i).Cells(3).Value '**Pega coluna da row pelo indice = 3 (a oculta)
 
         Dim d As Bitmap = My.Resources.folder
-        Dim f As Bitmap = My.Resources.file_icon
 
         ' Double-click only opens folders. A file row is left for Abrir or Enter.
         If Directory.Exists(texto) Then
@@ -481,7 +474,6 @@ Public Class FrmTex
         Dim texto As String = Me.DataGridView1.Rows.Item(i).Cells(3).Value
 
         Dim d As Bitmap = My.Resources.folder
-        Dim f As Bitmap = My.Resources.file_icon
 
         If Directory.Exists(texto) Then
             Dim caminhoabs As String = texto
@@ -594,7 +586,6 @@ Public Class FrmTex
 
             dire1 = New DirectoryInfo(caminhoabs)
             Dim folder As Bitmap = My.Resources.folder
-            Dim file As Bitmap = My.Resources.file_icon
 
             LimpaGrid(DataGridView1)
             Try
@@ -696,8 +687,6 @@ Public Class FrmTex
 
             dire1 = New DirectoryInfo(caminhoabs)
             Dim folder As Bitmap = My.Resources.folder
-            Dim autodwg As Bitmap = My.Resources.icondwg
-            Dim f As Bitmap = My.Resources.file_icon
 
             LimpaGrid(DataGridView2)
             Try
@@ -835,7 +824,6 @@ Public Class FrmTex
             Dim texto As String = Me.DataGridView2.Rows.Item(i).Cells(3).Value '**caminho abs direitório clicado (2 cliks)**
 
             Dim caminhoabs As String = Directorio
-            Dim pasta As String = Imgs
 
             Dim n As String = ""
             Dim s As String = ""
@@ -843,7 +831,6 @@ Public Class FrmTex
             Dim numero2 As Integer = 0
 
             Dim d As Bitmap = My.Resources.folder
-            Dim f As Bitmap = My.Resources.file_icon
 
             If Directory.Exists(texto) Then
 
@@ -939,7 +926,6 @@ Public Class FrmTex
             Dim texto As String = Me.DataGridView1.Rows.Item(i).Cells(3).Value
 
             Dim caminhoabs As String = DirectorioWeb
-            Dim pasta As String = ImgsWeb
 
             Dim n As String = ""
             Dim s As String = ""
@@ -947,7 +933,6 @@ Public Class FrmTex
             Dim numero2 As Integer = 0
 
             Dim d As Bitmap = My.Resources.folder
-            Dim f As Bitmap = My.Resources.file_icon
 
             If Directory.Exists(texto) Then
 
@@ -1225,7 +1210,6 @@ Public Class FrmTex
             _Click = False
 
             Dim d As Bitmap = My.Resources.folder
-            Dim f As Bitmap = My.Resources.file_icon
 
             Dim i As Integer = Me.DataGridView2.CurrentRow.Index
             Dim texto1 As String = Me.DataGridView2.Rows.Item(i).Cells(1).Value
@@ -1237,7 +1221,6 @@ Public Class FrmTex
             Dim numero2 As Integer = 0
 
             Dim caminho As String = Directorio
-            Dim pasta As String = Imgs
 
             If Directory.Exists(texto) Then
 
@@ -1331,7 +1314,6 @@ Public Class FrmTex
             _Click = False
 
             Dim d As Bitmap = My.Resources.folder
-            Dim f As Bitmap = My.Resources.file_icon
 
             Dim i As Integer = Me.DataGridView1.CurrentRow.Index
             Dim texto1 As String = Me.DataGridView1.Rows.Item(i).Cells(1).Value
@@ -1343,7 +1325,6 @@ Public Class FrmTex
             Dim numero2 As Integer = 0
 
             Dim caminho As String = DirectorioWeb
-            Dim pasta As String = ImgsWeb
 
             If Directory.Exists(texto) Then
 
@@ -1499,15 +1480,11 @@ Public Class FrmTex
 
         Dim index As Integer = Me.TabControl1.SelectedIndex
         Dim filtroc As String = Nothing
-        Dim n As String = ""
         Dim s As String = ""
-        Dim numero As Integer = 0
         Dim numero2 As Integer = 0
 
         dir = New DirectoryInfo(dirfiltro)
 
-        Dim d As Bitmap = My.Resources.folder
-        Dim f As Bitmap = My.Resources.file_icon
 
         Dim tamanho As Integer = filtro.Length
 
@@ -1697,11 +1674,9 @@ Public Class FrmTex
 
             Try
 
-                Dim n As String = ""
                 Dim numerot As Integer = 0
                 Dim s As String = ""
                 Dim t As String = ""
-                Dim numero As Integer = 0
                 Dim numero2 As Integer = 0
 
                 '****
@@ -1710,7 +1685,6 @@ Public Class FrmTex
                 Dim dirinfo = New DirectoryInfo(caminho)
 
                 Dim pastaico = My.Resources.folder
-                Dim fileico = My.Resources.file_icon
 
 
                 For Each di In dirinfo.GetDirectories
