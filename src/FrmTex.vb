@@ -383,10 +383,9 @@ Public Class FrmTex
 
         ' Double-click only opens folders. A file row is left for Abrir or Enter.
         If Directory.Exists(texto) Then
-            Dim caminhoabs As String = texto
             lbCategoria1.Text = lbCategoria1.Text + seta + texto1
             lbCategoria1.Update()
-            Label1.Text = caminhoabs
+            Label1.Text = texto
             Label1.Update()
 
             Dim file1 As FileInfo
@@ -476,10 +475,9 @@ Public Class FrmTex
         Dim d As Bitmap = My.Resources.folder
 
         If Directory.Exists(texto) Then
-            Dim caminhoabs As String = texto
             lbCategoria2.Text = lbCategoria2.Text + seta + texto1
             lbCategoria2.Update()
-            Label3.Text = caminhoabs
+            Label3.Text = texto
             Label3.Update()
 
             Dim file1 As FileInfo
@@ -572,8 +570,7 @@ Public Class FrmTex
             ' becomes "C:\Tex\Madeira" and "... >> Madeira >> Pinho" becomes "... >> Madeira".
             caminho = caminho.Substring(0, caminho.LastIndexOf(IO.Path.DirectorySeparatorChar)) 'Remove o último diretório
             texto2 = texto2.Substring(0, texto2.LastIndexOf(seta)) 'Remove o último categoria
-            Dim caminhoabs As String = caminho
-            Label3.Text = caminhoabs
+            Label3.Text = caminho
             lbCategoria2.Text = texto2
             Label3.Update()
 
@@ -584,7 +581,7 @@ Public Class FrmTex
             Dim numero As Integer = 0
             Dim numero2 As Integer = 0
 
-            dire1 = New DirectoryInfo(caminhoabs)
+            dire1 = New DirectoryInfo(caminho)
             Dim folder As Bitmap = My.Resources.folder
 
             LimpaGrid(DataGridView1)
@@ -673,8 +670,7 @@ Public Class FrmTex
 
             caminho = caminho.Substring(0, caminho.LastIndexOf(IO.Path.DirectorySeparatorChar)) 'Remove o último diretório
             texto2 = texto2.Substring(0, texto2.LastIndexOf(seta)) 'Remove o último categoria
-            Dim caminhoabs As String = caminho
-            Label1.Text = caminhoabs
+            Label1.Text = caminho
             lbCategoria1.Text = texto2
             Label1.Update()
 
@@ -685,7 +681,7 @@ Public Class FrmTex
             Dim numero As Integer = 0
             Dim numero2 As Integer = 0
 
-            dire1 = New DirectoryInfo(caminhoabs)
+            dire1 = New DirectoryInfo(caminho)
             Dim folder As Bitmap = My.Resources.folder
 
             LimpaGrid(DataGridView2)
@@ -823,8 +819,6 @@ Public Class FrmTex
 
             Dim texto As String = Me.DataGridView2.Rows.Item(i).Cells(3).Value '**caminho abs direitório clicado (2 cliks)**
 
-            Dim caminhoabs As String = Directorio
-
             Dim n As String = ""
             Dim s As String = ""
             Dim numero As Integer = 0
@@ -840,11 +834,9 @@ Public Class FrmTex
 
                 num = num + 1
 
-                caminhoabs = texto 'apenas recebe o texto
-
                 lbCategoria1.Text = lbCategoria1.Text + seta + texto1
                 lbCategoria1.Update()
-                Label1.Text = caminhoabs
+                Label1.Text = texto
                 Label1.Update()
 
                 Dim file1 As FileInfo
@@ -925,8 +917,6 @@ Public Class FrmTex
 
             Dim texto As String = Me.DataGridView1.Rows.Item(i).Cells(3).Value
 
-            Dim caminhoabs As String = DirectorioWeb
-
             Dim n As String = ""
             Dim s As String = ""
             Dim numero As Integer = 0
@@ -942,11 +932,9 @@ Public Class FrmTex
 
                 num2 = num2 + 1
 
-                caminhoabs = texto 'apenas recebe o texto
-
                 lbCategoria2.Text = lbCategoria2.Text + seta + texto1
                 lbCategoria2.Update()
-                Label3.Text = caminhoabs
+                Label3.Text = texto
                 Label3.Update()
 
                 Dim file1 As FileInfo
@@ -1220,17 +1208,14 @@ Public Class FrmTex
             Dim numero As Integer = 0
             Dim numero2 As Integer = 0
 
-            Dim caminho As String = Directorio
-
             If Directory.Exists(texto) Then
 
                 Pic2.Visible = True
                 Button8.Enabled = True
-                caminho = texto
 
                 lbCategoria1.Text = lbCategoria1.Text + seta + texto1
                 lbCategoria1.Update()
-                Label1.Text = caminho
+                Label1.Text = texto
                 Label1.Update()
 
                 Dim trabalhando As FileInfo
@@ -1324,17 +1309,14 @@ Public Class FrmTex
             Dim numero As Integer = 0
             Dim numero2 As Integer = 0
 
-            Dim caminho As String = DirectorioWeb
-
             If Directory.Exists(texto) Then
 
                 Pic2.Visible = True
                 Button1.Enabled = True
-                caminho = texto
 
                 lbCategoria2.Text = lbCategoria2.Text + seta + texto1
                 lbCategoria2.Update()
-                Label3.Text = caminho
+                Label3.Text = texto
                 Label3.Update()
 
                 Dim trabalhando As FileInfo
