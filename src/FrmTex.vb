@@ -324,13 +324,12 @@ Public Class FrmTex
         i = Me.DataGridView2.CurrentRow.Index '**Pega posição da linha
         Dim texto As String = Me.DataGridView2.Rows.Item(i).Cells(3).Value '**Pega caminho da linha (referência)
 
-        Dim cr As Bitmap = My.Resources.Pastadearquivos
         Dim anterior As Image = PictureBox1.Image
 
         If File.Exists(texto) Then
             PictureBox1.Image = System.Drawing.Bitmap.FromFile(texto)
         ElseIf IO.Directory.Exists(texto) Then
-            PictureBox1.Image = cr
+            PictureBox1.Image = My.Resources.Pastadearquivos
         End If
         If anterior IsNot Nothing AndAlso anterior IsNot PictureBox1.Image Then anterior.Dispose()
 
@@ -343,13 +342,12 @@ Public Class FrmTex
         i = Me.DataGridView1.CurrentRow.Index
         Dim texto As String = Me.DataGridView1.Rows.Item(i).Cells(3).Value
 
-        Dim cr As Bitmap = My.Resources.Pastadearquivos
         Dim anterior As Image = PictureBox1.Image
 
         If File.Exists(texto) Then
             PictureBox1.Image = System.Drawing.Bitmap.FromFile(texto)
         ElseIf IO.Directory.Exists(texto) Then
-            PictureBox1.Image = cr
+            PictureBox1.Image = My.Resources.Pastadearquivos
         End If
         If anterior IsNot Nothing AndAlso anterior IsNot PictureBox1.Image Then anterior.Dispose()
 
