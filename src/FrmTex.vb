@@ -260,10 +260,6 @@ Public Class FrmTex
             Close()
 
         Catch ex As Exception
-
-            If IsNothing(ex) Then
-
-            End If
         End Try
 
     End Sub
