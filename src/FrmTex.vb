@@ -354,9 +354,7 @@ Public Class FrmTex
     '****
     Private Sub DataGridView2_CellDoubleClick() Handles DataGridView2.CellDoubleClick
 
-        ' False then True leaves _Click2 True. What matters is _Click going False, which stops a
-        ' back listing paused in DoEvents.
-        _Click2 = False
+        ' _Click going False stops a back listing paused in DoEvents.
         _Click2 = True
         _Click = False
         '**Força threads a serem destruidas.**
@@ -451,7 +449,6 @@ Public Class FrmTex
 
     Private Sub DataGridView1_CellDoubleClick() Handles DataGridView1.CellDoubleClick
 
-        _Click2 = False
         _Click2 = True
         _Click = False
 
@@ -542,7 +539,6 @@ Public Class FrmTex
     'Botão de Retorno
     '****
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        _Click = False
         _Click = True
         _Click2 = False
 
@@ -646,7 +642,6 @@ Public Class FrmTex
     'Botão de Retorno
     '****
     Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
-        _Click = False
         _Click = True
         _Click2 = False
 
@@ -799,7 +794,6 @@ Public Class FrmTex
         Me.Update()
 
 
-        _Click2 = False
         _Click2 = True '**Força threads a serem destruidas.
         _Click = False
         '**Evita erros decorrente de processos em plano de fundo. (Invoke)**
